@@ -19,8 +19,8 @@ Public Module Harness
     Private Sub Init()
         ServerFolder = NewFolder(False)
         File.WriteAllText(Path.Combine(ServerFolder, "ckppver.rar"), "3.2.2.0")
-        server = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" {1} ""{2}""", Path.Combine(Stubs, "server", "server.py"), New Uri(Environment.GetEnvironmentVariable("http_proxy")).Port, ServerFolder)) With {.UseShellExecute = False})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() server.Kill()
+        server = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" {1} ""{2}""", Path.Combine(Stubs, "server", "server.py"), New Uri(Environment.GetEnvironmentVariable("http_proxy")).Port, ServerFolder)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() server.Kill()
         Thread.Sleep(500)
         Dim ready As New ManualResetEvent(False)
         Dim uiThread As New Thread(
@@ -136,6 +136,30 @@ Public Module Harness
     Public Sub Press(window As String, ParamArray keys() As String)
         Process.Start(New ProcessStartInfo("xdotool", "key --window " & window & " " & String.Join(" ", keys)) With {.UseShellExecute = False}).WaitForExit()
     End Sub
+
+    ' Browses from the disk list through the folder tree to folder, with the document type chosen.
+    Public Sub Browse(main As 校对小助手.mainform, folder As String, docType As Integer)
+        Run(Sub()
+                main.DocType.SelectedIndex = docType
+                main.DisksList.SelectedIndex = 0
+                For Each part In folder.Trim("/"c).Split("/"c)
+                    main.TreeView1.SelectedNode = main.TreeView1.SelectedNode.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "/" & part)
+                Next
+            End Sub)
+    End Sub
+
+    ' Clicks a cell's content, as the user's mouse does.
+    Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        Run(Sub()
+                grid.CurrentCell = grid.Rows(row).Cells(column)
+                GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+            End Sub)
+    End Sub
+
+    ' The rows of the error list: file, 序号, 位置, 误, 正, 修改.
+    Public Function Errors(main As 校对小助手.mainform) As List(Of String)
+        Return Run(Function() main.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value & ""))).ToList())
+    End Function
 
     Public Function ServerLog() As String
         Dim log As String = Path.Combine(ServerFolder, "requests.log")

@@ -3,7 +3,7 @@
 # loaded as the README's start command loads them. Ends with "N passed, N failed".
 set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
-dotnet build "$top/tests/tests.vbproj" -nologo -v q
+dotnet build "$top/tests/tests.vbproj" -nologo -v q -clp:ErrorsOnly
 if [ -z "$DISPLAY" ]; then
     Xvfb :77 -screen 0 1600x1000x24 >/dev/null 2>&1 &
     xvfb=$!
@@ -13,8 +13,10 @@ if [ -z "$DISPLAY" ]; then
 fi
 export LD_LIBRARY_PATH="$top/bin" LD_PRELOAD="$top/bin/libkernel32.so" http_proxy=http://127.0.0.1:18080
 set +e
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe "$top/tests/bin/tests.dll" -parallel none "$@" | tee /tmp/xunit-$$.log
-status=${PIPESTATUS[0]}
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe "$top/tests/bin/tests.dll" -parallel none "$@" > /tmp/xunit-$$.log 2>&1
+status=$?
+pkill -f "server.py 18080"
+cat /tmp/xunit-$$.log
 summary=$(grep -E "Total: [0-9]+" /tmp/xunit-$$.log | tail -1)
 total=$(echo "$summary" | sed -E 's/.*Total: ([0-9]+).*/\1/')
 failed=$(echo "$summary" | sed -E 's/.*Failed: ([0-9]+).*/\1/')

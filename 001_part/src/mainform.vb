@@ -819,7 +819,7 @@ Public Class mainform
             Else
                 myi = myi + 1
             End If
-        Loop Until myi = DataGridView1.Rows.Count OrElse DataGridView1.Rows(myi).Cells(2).Value & "" = "" Or (DataGridView1.Rows(myi).Cells(0).Value & "" <> "" And DataGridView1.Rows(myi).Cells(0).Value & "" <> TextBox1.Text)
+        Loop Until myi = DataGridView1.Rows.Count OrElse DataGridView1.Rows(myi).Cells(2).Value & "" = "" OrElse (DataGridView1.Rows(myi).Cells(0).Value & "" <> "" And DataGridView1.Rows(myi).Cells(0).Value & "" <> TextBox1.Text)
         isrepeat = tempbool
     End Function
 

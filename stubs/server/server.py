@@ -26,6 +26,9 @@ def recorded(path):
 
 
 class Handler(BaseHTTPRequestHandler):
+    def log_message(self, *args):
+        pass
+
     def answer(self, status, body):
         self.send_response(status)
         self.send_header('Content-Length', str(len(body)))
