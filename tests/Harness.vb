@@ -81,6 +81,7 @@ Public Module Harness
     ' Closes every window of the program, as the user would.
     Public Sub Close()
         Run(Sub()
+                If Forms.m_mainform IsNot Nothing Then Forms.m_mainform.Close()
                 Forms.mainform = Nothing
                 Forms.Form1 = Nothing
                 Forms.Form2 = Nothing
@@ -160,6 +161,15 @@ Public Module Harness
     Public Function Errors(main As 校对小助手.mainform) As List(Of String)
         Return Run(Function() main.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value & ""))).ToList())
     End Function
+
+    ' Lets the UI thread work until the condition holds, as a user waits for the window.
+    Public Sub WaitFor(condition As Func(Of Boolean))
+        For i = 1 To 100
+            If Run(condition) Then Return
+            Thread.Sleep(100)
+        Next
+        Throw New TimeoutException()
+    End Sub
 
     Public Function ServerLog() As String
         Dim log As String = Path.Combine(ServerFolder, "requests.log")

@@ -712,7 +712,7 @@ Public Class mainform
 
             foundtimes(0) = RichTextBox1.Find(dbstrs(0), startnext, pLen + 1 - startnext, RichTextBoxFinds.None)
 
-            While foundtimes(0) > 0
+            While foundtimes(0) >= 0
                 If isrepeat(foundtimes(0), dbstrs(0)) = True Then
                     foundtimes(1) = 1
                 ElseIf Strings.Len(dbstrs(2)) > 0 Then
