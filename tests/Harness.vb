@@ -43,8 +43,8 @@ Public Module Harness
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ckpp-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         If withProgram Then
-            For Each name In {"校对小助手.exe", "ckppupload.exe", "jdck.mdb"}
-                File.Copy(Path.Combine(Bin, name), Path.Combine(folder, name))
+            For Each name In Directory.GetFiles(Bin).Where(Function(f) Not f.EndsWith(".pdb") And Not f.EndsWith(".so"))
+                File.Copy(name, Path.Combine(folder, Path.GetFileName(name)))
             Next
         End If
         Return folder
@@ -104,7 +104,7 @@ Public Module Harness
             If form.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(Field(form, "msgbox_text")))
                 Dim buttons = DirectCast(Field(form, "buttons"), Button())
-                Dim button = If(buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = Answer), buttons(0))
+                Dim button = If(buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = Answer.ToString()), buttons.Last(Function(b) b IsNot Nothing))
                 button.PerformClick()
             ElseIf form.GetType().Name = "DialogForm" AndAlso TypeOf Field(form, "owner") Is FileDialog Then
                 Dim dialog As Object = Field(form, "owner")
@@ -170,6 +170,11 @@ Public Module Harness
         Next
         Throw New TimeoutException()
     End Sub
+
+    Public Function Proofread(main As 校对小助手.mainform) As List(Of String)
+        Run(Sub() main.校对ToolStripMenuItem.PerformClick())
+        Return Errors(main)
+    End Function
 
     Public Function ServerLog() As String
         Dim log As String = Path.Combine(ServerFolder, "requests.log")

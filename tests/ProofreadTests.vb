@@ -6,11 +6,6 @@ Public Class ProofreadTests
     Private ReadOnly folder As String = NewFolder()
     Private ReadOnly docs As String = NewFolder(False)
 
-    Private Function Proofread(main As 校对小助手.mainform) As List(Of String)
-        Run(Sub() main.校对ToolStripMenuItem.PerformClick())
-        Return Errors(main)
-    End Function
-
     <Fact>
     Public Sub BrowsingListsOnlyTheChosenType()
         File.WriteAllText(Path.Combine(docs, "a.txt"), "文本")

@@ -922,6 +922,7 @@ Public Class mainform
         For tempj = 0 To DataGridView2.Rows.Count - 1
             If DataGridView2.Rows(tempj).Cells(0).Value = True Then
                 DataGridView2.Rows(tempj).Selected = True
+                getdoccontent(tempj)
                 myi = 0
                 Do
                     If DataGridView1.Rows(myi).Cells(0).Value & "" = workpath & DataGridView2.Rows(tempj).Cells(2).Value Then

@@ -2,7 +2,8 @@
  * Built into libkernel32.so (see README). On LD_LIBRARY_PATH it gives GetLogicalDriveStringsA,
  * which reports one drive, C:\, the Linux root. Loaded with LD_PRELOAD it also applies Windows
  * path rules to the C library's file calls: '\' separates folders, and "X:\" (wherever it stands,
- * as Mono prefixes relative names with the current folder) starts again at the root. */
+ * as Mono prefixes relative names with the current folder) starts again at the root; and, as Windows
+ * has no execute bit, a *.exe file that exists may be run (Mono starts a program only if it may). */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <dirent.h>
@@ -11,6 +12,7 @@
 #include <stdarg.h>
 #include <stdio.h>
 #include <string.h>
+#include <strings.h>
 #include <sys/stat.h>
 #include <unistd.h>
 
@@ -63,8 +65,15 @@ PATH1(int, __lxstat64, (int v, const char *path, struct stat64 *st), (v, path, s
 PATH1(int, fstatat, (int fd, const char *path, struct stat *st, int flag), (fd, path, st, flag))
 PATH1(int, fstatat64, (int fd, const char *path, struct stat64 *st, int flag), (fd, path, st, flag))
 PATH1(int, statx, (int fd, const char *path, int flag, unsigned int mask, struct statx *st), (fd, path, flag, mask, st))
-PATH1(int, access, (const char *path, int mode), (path, mode))
-PATH1(int, faccessat, (int fd, const char *path, int mode, int flag), (fd, path, mode, flag))
+
+static int exe_mode(const char *path, int mode)
+{
+    size_t n = strlen(path);
+    return n > 4 && strcasecmp(path + n - 4, ".exe") == 0 ? (mode & ~X_OK) | F_OK : mode;
+}
+
+PATH1(int, access, (const char *path, int mode), (path, exe_mode(path, mode)))
+PATH1(int, faccessat, (int fd, const char *path, int mode, int flag), (fd, path, exe_mode(path, mode), flag))
 PATH1(int, mkdir, (const char *path, mode_t mode), (path, mode))
 PATH1(int, rmdir, (const char *path), (path))
 PATH1(int, unlink, (const char *path), (path))
@@ -79,6 +88,13 @@ int rename(const char *from, const char *to)
 {
     char b1[PATH_MAX], b2[PATH_MAX];
     REAL(rename);
+    return real(winpath(from, b1), winpath(to, b2));
+}
+
+int link(const char *from, const char *to)
+{
+    char b1[PATH_MAX], b2[PATH_MAX];
+    REAL(link);
     return real(winpath(from, b1), winpath(to, b2));
 }
 
