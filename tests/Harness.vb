@@ -143,6 +143,7 @@ Public Module Harness
         Run(Sub()
                 main.DocType.SelectedIndex = docType
                 main.DisksList.SelectedIndex = 0
+                main.TreeView1.SelectedNode = main.TreeView1.Nodes(0)
                 For Each part In folder.Trim("/"c).Split("/"c)
                     main.TreeView1.SelectedNode = main.TreeView1.SelectedNode.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "/" & part)
                 Next
