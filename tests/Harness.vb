@@ -10,6 +10,7 @@ Public Module Harness
     Public ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(Bin, "..", "stubs"))
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
+    Public ReadOnly Started As New List(Of Process)
     Public FileToPick As String
     Public ServerFolder As String
     Private ui As Control
@@ -116,9 +117,11 @@ Public Module Harness
 
     ' Runs one of the two programs in its own process, as the README's start command does.
     Public Function StartProcess(folder As String, exe As String, Optional proxy As String = Nothing) As Process
+        If ui Is Nothing Then Init()
         Dim info As New ProcessStartInfo("mono", exe) With {.UseShellExecute = False, .WorkingDirectory = folder}
         If proxy IsNot Nothing Then info.EnvironmentVariables("http_proxy") = proxy
-        Return Process.Start(info)
+        Started.Add(Process.Start(info))
+        Return Started.Last()
     End Function
 
     ' The X window of that title, as xwininfo lists it; Nothing when none shows within the time.
