@@ -11,6 +11,7 @@ Public Module Harness
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
     Public ReadOnly Started As New List(Of Process)
+    Private ReadOnly Folders As New List(Of String)
     Public FileToPick As String
     Public ServerFolder As String
     Private ui As Control
@@ -21,7 +22,13 @@ Public Module Harness
         ServerFolder = NewFolder(False)
         File.WriteAllText(Path.Combine(ServerFolder, "ckppver.rar"), "3.2.2.0")
         server = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" {1} ""{2}""", Path.Combine(Stubs, "server", "server.py"), New Uri(Environment.GetEnvironmentVariable("http_proxy")).Port, ServerFolder)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() server.Kill()
+        AddHandler AppDomain.CurrentDomain.DomainUnload,
+            Sub()
+                server.Kill()
+                For Each folder In Folders
+                    Directory.Delete(folder, True)
+                Next
+            End Sub
         Thread.Sleep(500)
         Dim ready As New ManualResetEvent(False)
         Dim uiThread As New Thread(
@@ -43,6 +50,7 @@ Public Module Harness
     Public Function NewFolder(Optional withProgram As Boolean = True) As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ckpp-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
+        Folders.Add(folder)
         If withProgram Then
             For Each name In Directory.GetFiles(Bin).Where(Function(f) Not f.EndsWith(".pdb") And Not f.EndsWith(".so"))
                 File.Copy(name, Path.Combine(folder, Path.GetFileName(name)))
@@ -100,17 +108,35 @@ Public Module Harness
         Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
     End Function
 
+    ' Each box is answered once; a file dialog still open 3 s after its answer (the file was refused) is cancelled.
+    Private ReadOnly answered As New Dictionary(Of Form, Date)
+
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
-        For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If form.GetType().Name = "MessageBoxForm" Then
+        Dim forms = Application.OpenForms.Cast(Of Form).ToList()
+        Dim boxes = forms.Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+        For Each form As Form In If(boxes.Any(), boxes, forms)
+            Dim button As Button = Nothing
+            Dim fileName As ComboBox = Nothing
+            If form.GetType().Name = "MessageBoxForm" And Not answered.ContainsKey(form) Then
                 Messages.Add(CStr(Field(form, "msgbox_text")))
                 Dim buttons = DirectCast(Field(form, "buttons"), Button())
-                Dim button = If(buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = Answer.ToString()), buttons.Last(Function(b) b IsNot Nothing))
-                button.PerformClick()
+                button = If(buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = Answer.ToString()), buttons.Last(Function(b) b IsNot Nothing))
             ElseIf form.GetType().Name = "DialogForm" AndAlso TypeOf Field(form, "owner") Is FileDialog Then
                 Dim dialog As Object = Field(form, "owner")
-                DirectCast(Field(dialog, "fileNameComboBox"), ComboBox).Text = FileToPick
-                DirectCast(Field(dialog, "openSaveButton"), Button).PerformClick()
+                If Not answered.ContainsKey(form) Then
+                    fileName = DirectCast(Field(dialog, "fileNameComboBox"), ComboBox)
+                    button = DirectCast(Field(dialog, "openSaveButton"), Button)
+                ElseIf Now - answered(form) > TimeSpan.FromSeconds(3) Then
+                    button = DirectCast(Field(dialog, "cancelButton"), Button)
+                End If
+            End If
+            If button IsNot Nothing Then
+                answered(form) = Now
+                Dim pick As String = FileToPick
+                form.BeginInvoke(Sub()
+                                     If fileName IsNot Nothing Then fileName.Text = pick
+                                     button.PerformClick()
+                                 End Sub)
             End If
         Next
     End Sub
@@ -172,7 +198,7 @@ Public Module Harness
             If Run(condition) Then Return
             Thread.Sleep(100)
         Next
-        Throw New TimeoutException()
+        Throw New TimeoutException(String.Join(" | ", Messages))
     End Sub
 
     Public Function Proofread(main As 校对小助手.mainform) As List(Of String)

@@ -65,7 +65,7 @@ Public Class WordsTests
     <Fact>
     Public Sub ImportingAnExcelFile()
         Start(folder)
-        FileToPick = Path.Combine(Bin, "..", "tests", "data", "words.xls")
+        FileToPick = Path.GetFullPath(Path.Combine(Bin, "..", "tests", "data", "words.xls"))
         Dim words = OpenWords(Function(m) m.导入词汇ToolStripMenuItem)
         WaitFor(Function() words.DataGridView1.Rows.Count > 2)
         Save(words)

@@ -5,12 +5,14 @@ set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$top/tests/tests.vbproj" -nologo -v q -clp:ErrorsOnly
 if [ -z "$DISPLAY" ]; then
-    Xvfb :77 -screen 0 1600x1000x24 >/dev/null 2>&1 &
+    Xvfb -displayfd 3 -screen 0 1600x1000x24 3>/tmp/xvfb-$$ 2>/dev/null &
     xvfb=$!
-    trap 'kill $xvfb' EXIT
-    export DISPLAY=:77
-    sleep 1
+    trap 'kill $xvfb; rm -f /tmp/xvfb-$$' EXIT
+    while [ ! -s /tmp/xvfb-$$ ]; do sleep 0.2; done
+    export DISPLAY=:$(cat /tmp/xvfb-$$)
 fi
+# Mono's file dialogs start in the user's Desktop folder, which a new machine lacks.
+mkdir -p "$HOME/Desktop"
 export LD_LIBRARY_PATH="$top/bin" LD_PRELOAD="$top/bin/libkernel32.so" http_proxy=http://127.0.0.1:18080
 set +e
 mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe "$top/tests/bin/tests.dll" -parallel none "$@" > /tmp/xunit-$$.log 2>&1

@@ -22,7 +22,7 @@ int GetLogicalDriveStringsA(int length, char *buffer)
     if (length < (int)sizeof drives)
         return sizeof drives;
     memcpy(buffer, drives, sizeof drives);
-    return sizeof drives - 2;
+    return sizeof drives - 1;
 }
 
 /* Rewrites a Windows-style path into buf; returns the path to use. */
