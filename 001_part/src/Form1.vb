@@ -87,7 +87,7 @@ Public Class Form1
             Dim terror As String = Trim(row.Cells(0).Value & "")
             Dim tright As String = Trim(row.Cells(1).Value & "")
             Dim tbut As String = Trim(row.Cells(2).Value & "")
-            If Column4.Visible = False Then
+            If mainform.action <> "" Then
                 runsql("DELETE FROM words WHERE terror=?", terror)
                 runsql("INSERT INTO words (terror,tright,tbut,tgrade,tperson,tdate) Values (?,?,?,?,?,?)", terror, tright, tbut, "基本", True, Now)
                 added = added & terror & ";" & tright & ";" & tbut & "</br>"

@@ -103,7 +103,7 @@ int link(const char *from, const char *to)
     {                                                 \
         char b1[PATH_MAX];                            \
         mode_t mode = 0;                              \
-        if (flags & (O_CREAT | O_TMPFILE)) {          \
+        if ((flags & O_CREAT) || (flags & __O_TMPFILE) == __O_TMPFILE) { \
             va_list ap;                               \
             va_start(ap, flags);                      \
             mode = va_arg(ap, mode_t);                \
