@@ -11,6 +11,11 @@ Public Class ProofreadTests
         File.WriteAllText(Path.Combine(docs, "a.txt"), "文本")
         File.WriteAllText(Path.Combine(docs, "b.htm"), "网页")
         File.WriteAllText(Path.Combine(docs, "c.png"), "")
+        ' Lock files of the chosen type among files of another type, in the file system's own order.
+        For n = 1 To 8
+            File.WriteAllText(Path.Combine(docs, "~" & n & ".txt"), "")
+            File.WriteAllText(Path.Combine(docs, n & ".png"), "")
+        Next
         Dim main = Start(folder)
         Browse(main, docs, 3)
         Assert.Equal({"/a.txt"}, Run(Function() main.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray()))
@@ -28,6 +33,7 @@ Public Class ProofreadTests
         Dim name As String = Run(Function() main.workpath) & "/a.txt"
         Assert.Equal({name & "|1|3|再接再励|再接再厉|True", "|2|9|迫不急待|迫不及待|True"}, rows)
         Assert.Equal({"校对完毕！"}, Messages)
+        Assert.Equal({False, False}, Run(Function() main.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(5).ReadOnly).ToArray()))
         Close()
     End Sub
 

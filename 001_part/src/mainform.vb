@@ -137,9 +137,9 @@ Public Class mainform
                 End Select
                 If istoshow = True And InStr(FilePath(index), "~") = 0 Then
                     DataGridView2.Rows.Add(True, img, Strings.Right(FilePath(index), Len(FilePath(index)) - InStrRev(FilePath(index), "\")))
-                    istoshow = False
                     DataGridView2.ClearSelection()
                 End If
+                istoshow = False
             Next
 
             For index = 0 To DataGridView2.Rows.Count - 1
@@ -776,7 +776,7 @@ Public Class mainform
                         DataGridView1.Rows(i).Cells(tempi).Value = dbstrs(tempi - 3)
                     Next
                     DataGridView1.Rows(i).Cells(5).Value = True
-                    DataGridView1.Rows(lastrow).Cells(5).ReadOnly = False
+                    DataGridView1.Rows(i).Cells(5).ReadOnly = False
                     DataGridView1.FirstDisplayedScrollingRowIndex = i
                 End If
                 startnext = foundtimes(0) + aimlen - 1
