@@ -7,7 +7,7 @@ dotnet build "$top/tests/tests.vbproj" -nologo -v q -clp:ErrorsOnly
 if [ -z "$DISPLAY" ]; then
     Xvfb -displayfd 3 -screen 0 1600x1000x24 3>/tmp/xvfb-$$ 2>/dev/null &
     xvfb=$!
-    trap 'kill $xvfb; rm -f /tmp/xvfb-$$' EXIT
+    trap 'kill $xvfb; wait $xvfb; rm -f /tmp/xvfb-$$' EXIT
     while [ ! -s /tmp/xvfb-$$ ]; do sleep 0.2; done
     export DISPLAY=:$(cat /tmp/xvfb-$$)
 fi
