@@ -49,10 +49,10 @@ Public Class ProofreadTests
     <Fact>
     Public Sub ExceptionSuppressesOnlyItsOwnPlace()
         Query(folder, "UPDATE words SET tbut='按装置;按装好' WHERE terror='按装'")
-        File.WriteAllText(Path.Combine(docs, "a.txt"), "请按装置说明操作，然后按装软件。")
+        File.WriteAllText(Path.Combine(docs, "a.txt"), "按装置说明操作，然后按装软件。")
         Dim main = Start(folder)
         Browse(main, docs, 3)
-        Assert.Equal({"11|按装"}, Proofread(main).Select(Function(r) String.Join("|", r.Split("|"c).Skip(2).Take(2))))
+        Assert.Equal({"10|按装"}, Proofread(main).Select(Function(r) String.Join("|", r.Split("|"c).Skip(2).Take(2))))
         Close()
     End Sub
 

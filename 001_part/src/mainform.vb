@@ -725,7 +725,8 @@ Public Class mainform
                             foundtimes(1) = RichTextBox1.Find(strarr(tempi), foundtimes(0) - 5, foundtimes(0) + Strings.Len(strarr(tempi)) + 10, RichTextBoxFinds.None)
                         End If
 
-                        If foundtimes(1) > 0 Then
+                        If foundtimes(1) >= 0 Then
+                            foundtimes(1) = 1
                             Exit For
                         End If
                     Next
