@@ -45,12 +45,13 @@ Public Class ProcessTests
     End Sub
 
     <Fact>
-    Public Sub UpdaterWithoutServerReportsFailure()
+    Public Sub UpdaterWithoutServerKeepsTheProgram()
+        Dim oldProgram = File.ReadAllBytes(Path.Combine(folder, "校对小助手.exe"))
         Dim updater = StartProcess(folder, "ckppupload.exe", "http://127.0.0.1:9")
         Dim box = FindWindow("提示：")
         Assert.NotNull(box)
-        Assert.True(File.Exists(Path.Combine(folder, "校对小助手.bak")))
-        Assert.False(File.Exists(Path.Combine(folder, "校对小助手.exe")))
+        Assert.False(File.Exists(Path.Combine(folder, "校对小助手.bak")))
+        Assert.Equal(oldProgram, File.ReadAllBytes(Path.Combine(folder, "校对小助手.exe")))
         Press(box, "Return")
         Assert.True(updater.WaitForExit(20000))
     End Sub

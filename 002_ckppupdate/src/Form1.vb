@@ -50,6 +50,9 @@ Public Class Form1
                 Shell("校对小助手.exe", AppWinStyle.MinimizedFocus)
             End If
         Else
+            If IO.File.Exists("校对小助手.bak") Then
+                Rename("校对小助手.bak", "校对小助手.exe")
+            End If
             MsgBox("更新失败！请重新下载安装。", vbInformation + vbOKOnly, "提示：")
         End If
 
