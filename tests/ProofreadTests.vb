@@ -39,10 +39,14 @@ Public Class ProofreadTests
 
     <Fact>
     Public Sub TypoAtTheStartIsListedWithItsLaterPlaces()
-        File.WriteAllText(Path.Combine(docs, "a.txt"), "再接再励，大家再接再励。")
+        Query(folder, "INSERT INTO words (terror, tright) VALUES ('象', '像')")
+        File.WriteAllText(Path.Combine(docs, "a.txt"), "再接再励，大家再接再励，象这样。")
         Dim main = Start(folder)
         Browse(main, docs, 3)
-        Assert.Equal({"0", "7"}, Proofread(main).Select(Function(r) r.Split("|"c)(2)))
+        ' A word of one character is searched for again after its place, not at it.
+        Dim checking = Task.Run(Function() Proofread(main))
+        Assert.True(checking.Wait(30000))
+        Assert.Equal({"0|再接再励", "7|再接再励", "12|象"}, checking.Result.Select(Function(r) String.Join("|", r.Split("|"c).Skip(2).Take(2))))
         Close()
     End Sub
 
