@@ -108,7 +108,7 @@ Public Module Harness
         Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
     End Function
 
-    ' Each box is answered once; a file dialog still open 3 s after its answer (the file was refused) is cancelled.
+    ' Each box is answered once while it shows; a file dialog still open 3 s after its answer (the file was refused) is cancelled.
     Private ReadOnly answered As New Dictionary(Of Form, Date)
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
@@ -131,6 +131,8 @@ Public Module Harness
                 End If
             End If
             If button IsNot Nothing Then
+                ' A dialog shown again (the same form) is a new question.
+                If Not answered.ContainsKey(form) Then AddHandler form.VisibleChanged, Sub(shown, args) answered.Remove(DirectCast(shown, Form))
                 answered(form) = Now
                 Dim pick As String = FileToPick
                 form.BeginInvoke(Sub()

@@ -143,6 +143,11 @@ Public Class ProofreadTests
         Run(Sub() main.打开ToolStripMenuItem.PerformClick())
         Assert.Equal(Run(Function() main.workpath) & "/a.txt", Run(Function() main.TextBox1.Text))
         Assert.Equal("我们要再接再励。", Run(Function() main.RichTextBox1.Text))
+        ' A Word file is read as a document, not as text.
+        File.Copy(Path.Combine(Bin, "..", "tests", "data", "sample.doc"), Path.Combine(docs, "sample.doc"))
+        FileToPick = "sample.doc"
+        Run(Sub() main.打开ToolStripMenuItem.PerformClick())
+        Assert.Contains("我们要再接再励，争取更大的成绩。", Run(Function() main.RichTextBox1.Text))
         Close()
     End Sub
 

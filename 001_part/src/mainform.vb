@@ -559,19 +559,19 @@ Public Class mainform
                 End If
             Next
 
+            workpath = Strings.Left(Flnm, InStrRev(Flnm, "\"))
             For index = 0 To DataGridView2.Rows.Count - 1
                 If InStr(Flnm, DataGridView2.Rows(index).Cells(2).Value) = 0 Then
                     DataGridView2.Rows(index).Cells(0).Value = False
                 Else
                     DataGridView2.Rows(index).Selected = True
+                    If workpath & DataGridView2.Rows(index).Cells(2).Value = Flnm Then getdoccontent(index)
                 End If
             Next
 
-            RichTextBox1.Text = My.Computer.FileSystem.ReadAllText(Flnm, System.Text.Encoding.Default)
             RichTextBox1.Refresh()
             DataGridView1.Rows.Clear()
             ToolStripStatusLabel1.Text = "读取结束"
-            workpath = Strings.Left(Flnm, InStrRev(Flnm, "\"))
         End If
     End Sub
 
