@@ -1042,6 +1042,7 @@ Public Class mainform
     End Sub
 
     Private Sub datagridview1selected()
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim aimindex As String = DataGridView1.CurrentRow.Index
         Dim aimstr As String = DataGridView1.Rows(aimindex).Cells(3).Value
         Dim aimfile As String = ""
