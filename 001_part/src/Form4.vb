@@ -41,6 +41,7 @@ Public Class Form4
             TextBox5.Text = dts.Rows(0)(5).ToString
         End If
         dts.Reset()
+        conn.Close()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

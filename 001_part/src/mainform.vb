@@ -58,8 +58,10 @@ Public Class mainform
         End If
 
         ' 绘制节点外观
-        e.Graphics.FillRectangle(New SolidBrush(nodeBackColor), New Rectangle(e.Bounds.Location, New Size(TreeView1.Width - e.Bounds.X, e.Bounds.Height)))
-        e.Graphics.DrawString(e.Node.Text, TreeView1.Font, New SolidBrush(nodeForeColor), e.Bounds)
+        Using backBrush As New SolidBrush(nodeBackColor), foreBrush As New SolidBrush(nodeForeColor)
+            e.Graphics.FillRectangle(backBrush, New Rectangle(e.Bounds.Location, New Size(TreeView1.Width - e.Bounds.X, e.Bounds.Height)))
+            e.Graphics.DrawString(e.Node.Text, TreeView1.Font, foreBrush, e.Bounds)
+        End Using
     End Sub
 
     Private Sub DisksList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisksList.SelectedIndexChanged
@@ -251,7 +253,8 @@ Public Class mainform
             System.GC.Collect()
             System.GC.WaitForPendingFinalizers()
 
-            If ver > currver Then
+            Dim newver As Version = Nothing
+            If Version.TryParse(ver, newver) AndAlso newver > New Version(currver) Then
                 ToolStripMenuItem2.Enabled = True
             End If
         End If
@@ -1093,7 +1096,7 @@ Public Class mainform
     Private Sub AllselectCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles AllselectCheckBox.CheckedChanged
         If DataGridView2.Rows.Count > 0 Then
             For index = 0 To DataGridView2.Rows.Count - 1
-                DataGridView2.Rows(index).Cells(0).Value = AllselectCheckBox.CheckState
+                DataGridView2.Rows(index).Cells(0).Value = AllselectCheckBox.Checked
             Next
             DataGridView2.ClearSelection()
         End If
