@@ -783,7 +783,7 @@ Public Class mainform
                     DataGridView1.Rows(i).Cells(5).ReadOnly = False
                     DataGridView1.FirstDisplayedScrollingRowIndex = i
                 End If
-                startnext = foundtimes(0) + aimlen
+                startnext = foundtimes(0) + Math.Max(aimlen - 1, 1)
                 foundtimes(0) = RichTextBox1.Find(dbstrs(0), startnext, pLen, RichTextBoxFinds.None)
                 If foundtimes(0) < 0 Then
                     Exit While
