@@ -68,13 +68,13 @@ Public Class mainform
         oldnode = Nothing
         workpath = DisksList.SelectedItem
         AllselectCheckBox.Checked = False
-        Dim alice As TreeNode = New TreeNode()
+        Dim dirnode As TreeNode = New TreeNode()
         TreeView1.Nodes.Clear()
-        alice.Text = Microsoft.VisualBasic.Left(DisksList.SelectedItem, Len(DisksList.SelectedItem) - 1)
-        TreeView1.Nodes.Add(alice)
-        TreeView1.SelectedNode = alice
+        dirnode.Text = Microsoft.VisualBasic.Left(DisksList.SelectedItem, Len(DisksList.SelectedItem) - 1)
+        TreeView1.Nodes.Add(dirnode)
+        TreeView1.SelectedNode = dirnode
         TreeView1.SelectedNode.Expand()
-        alice = Nothing
+        dirnode = Nothing
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
@@ -173,23 +173,23 @@ Public Class mainform
         Dim DirPath() As String = Directory.GetDirectories(workpath, "*", SearchOption.TopDirectoryOnly)
         Dim index As Integer
         For index = 0 To UBound(DirPath)
-            Dim alice As TreeNode = New TreeNode()
+            Dim dirnode As TreeNode = New TreeNode()
             If (My.Computer.FileSystem.GetDirectoryInfo(DirPath(index)).Attributes And FileAttributes.Hidden) = 0 Then
-                alice.Text = Strings.Right(DirPath(index), Len(DirPath(index)) - Len(workpath))
+                dirnode.Text = Strings.Right(DirPath(index), Len(DirPath(index)) - Len(workpath))
                 Dim isexist As Boolean = False
                 Dim nodeindex As Integer
                 For nodeindex = 0 To fathernode.Nodes.Count - 1
-                    If fathernode.Nodes(nodeindex).Text = alice.Text Then
+                    If fathernode.Nodes(nodeindex).Text = dirnode.Text Then
                         isexist = True
                         Exit For
                     End If
                 Next
                 If isexist = False Then
-                    alice.Text = Strings.Right(DirPath(index), Len(DirPath(index)) - Len(workpath))
-                    fathernode.Nodes.Add(alice)
+                    dirnode.Text = Strings.Right(DirPath(index), Len(DirPath(index)) - Len(workpath))
+                    fathernode.Nodes.Add(dirnode)
                 End If
             End If
-            alice = Nothing
+            dirnode = Nothing
         Next
         fathernode = Nothing
     End Sub
@@ -197,26 +197,26 @@ Public Class mainform
     Public Sub Singlefileopen(ByVal oppath As String, ByVal opfile As String)
         Dim arrpath() As String = Split(Strings.Left(oppath, Len(oppath) - 1), "\")
         Dim index As Integer
-        Dim alice As TreeNode
+        Dim dirnode As TreeNode
         Dim node1 As TreeNode
-        alice = New TreeNode()
+        dirnode = New TreeNode()
         node1 = New TreeNode()
 
         For index = 0 To UBound(arrpath)
             If index = 0 Then
-                alice.Text = arrpath(index)
-                TreeView1.Nodes.Add(alice)
+                dirnode.Text = arrpath(index)
+                TreeView1.Nodes.Add(dirnode)
             Else
                 node1 = New TreeNode()
                 node1.Text = arrpath(index)
-                alice.Nodes.Add(node1)
-                alice = node1
+                dirnode.Nodes.Add(node1)
+                dirnode = node1
                 node1 = Nothing
             End If
         Next
 
-        TreeView1.SelectedNode = alice
-        alice = Nothing
+        TreeView1.SelectedNode = dirnode
+        dirnode = Nothing
 
         If opfile <> "" Then
             Dim img As Bitmap
@@ -549,11 +549,11 @@ Public Class mainform
             Flnm = OpenFileDialog1.FileName
             TextBox1.Text = Flnm
             DisksList.SelectedItem = Mid(Flnm, 1, 3)
-            Dim alice As TreeNode = New TreeNode()
+            Dim dirnode As TreeNode = New TreeNode()
 
-            alice.Text = Mid(Flnm, 1, InStrRev(Flnm, "\"))
-            TreeView1.Nodes.Add(alice)
-            TreeView1.SelectedNode = alice
+            dirnode.Text = Mid(Flnm, 1, InStrRev(Flnm, "\"))
+            TreeView1.Nodes.Add(dirnode)
+            TreeView1.SelectedNode = dirnode
 
             For index = 0 To DocType.Items.Count - 1
                 If InStr(DocType.Items(DocType.Items.Count - 1 - index), Strings.Right(Flnm, 3).ToLower) > 0 Then
