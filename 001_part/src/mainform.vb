@@ -268,9 +268,9 @@ Public Class mainform
         If File.Exists(Mypath & "\skin.rec") Then
             skinid = CInt(File.ReadAllText(Mypath & "\skin.rec"))
         End If
-        Dim methodinfo As Bitmap
-        methodinfo = New Bitmap(ImageList1.Images(skinid - 1))
-        Me.Icon = Icon.FromHandle(methodinfo.GetHicon)
+        Dim skinicon As Bitmap
+        skinicon = New Bitmap(ImageList1.Images(skinid - 1))
+        Me.Icon = Icon.FromHandle(skinicon.GetHicon)
         Select Case skinid
             Case 1
                 skinsstyle = {"CornflowerBlue", "LightSteelBlue", "Beige"}
@@ -855,7 +855,7 @@ Public Class mainform
         Dim tempj As Integer
         Dim lasti As Integer
         Dim cvtstr As String = ""
-        Dim aimpostring As Integer
+        Dim aimposition As Integer
         Dim aimstrlen As Integer
         Dim filecount As Integer = 0
 
@@ -935,15 +935,15 @@ Public Class mainform
                             If DataGridView1.Rows(myi).Cells(5).EditedFormattedValue.ToString = "True" And DataGridView1.Rows(myi).Cells(2).Value & "" > "" Then
                                 DataGridView1.Rows(myi).DefaultCellStyle.BackColor() = Color.CornflowerBlue
                                 DataGridView1.FirstDisplayedScrollingRowIndex = myi
-                                aimpostring = CInt(DataGridView1.Rows(myi).Cells(2).Value) + lasti
+                                aimposition = CInt(DataGridView1.Rows(myi).Cells(2).Value) + lasti
                                 temppath = DataGridView1.Rows(myi).Cells(3).Value
                                 cvtstr = DataGridView1.Rows(myi).Cells(4).Value
                                 aimstrlen = Strings.Len(temppath)
-                                RichTextBox1.SelectionStart = aimpostring
+                                RichTextBox1.SelectionStart = aimposition
                                 RichTextBox1.SelectionLength = aimstrlen
                                 If RichTextBox1.SelectedText = temppath Then
-                                    RichTextBox1.Text = RichTextBox1.Text.Remove(aimpostring, aimstrlen)
-                                    RichTextBox1.Text = RichTextBox1.Text.Insert(aimpostring, cvtstr)
+                                    RichTextBox1.Text = RichTextBox1.Text.Remove(aimposition, aimstrlen)
+                                    RichTextBox1.Text = RichTextBox1.Text.Insert(aimposition, cvtstr)
                                     RichTextBox1.Update()
                                     lasti = lasti + Strings.Len(cvtstr) - aimstrlen
                                 End If
@@ -1046,12 +1046,12 @@ Public Class mainform
 
     Private Sub datagridview1selected()
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
-        Dim aimindex As String = DataGridView1.CurrentRow.Index
+        Dim aimindex As Integer = DataGridView1.CurrentRow.Index
         Dim aimstr As String = DataGridView1.Rows(aimindex).Cells(3).Value
         Dim aimfile As String = ""
-        Dim aimpostring As Integer
+        Dim aimposition As Integer
 
-        aimpostring = DataGridView1.Rows(aimindex).Cells(2).Value
+        aimposition = DataGridView1.Rows(aimindex).Cells(2).Value
         '如果内容为空，则一直搜索到第一行有数据为止
         If DataGridView1.Rows(aimindex).Cells(0).Value & "" = "" Then
             For tempj As Integer = aimindex - 1 To 0 Step -1
@@ -1073,7 +1073,7 @@ Public Class mainform
             Next
         End If
 
-        RichTextBox1.SelectionStart = aimpostring
+        RichTextBox1.SelectionStart = aimposition
         RichTextBox1.SelectionLength = Len(aimstr)
         RichTextBox1.ScrollToCaret()
 
