@@ -323,7 +323,6 @@ Public Class mainform
         Dim URI As String
         Dim values As New Specialized.NameValueCollection
         Dim responseBytes As Byte()
-        Dim End_Result As String = ""
 
         conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Mypath & "\jdck.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         conn.Open()
@@ -408,7 +407,6 @@ Public Class mainform
             Dim URI As String
             Dim values As New Specialized.NameValueCollection
             Dim responseBytes As Byte()
-            Dim End_Result As String = ""
 
             wc.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
             wc.Encoding = Encoding.UTF8
@@ -482,8 +480,6 @@ Public Class mainform
     End Sub
 
     Private Sub mainform_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
-        Dim wd As Integer = Me.Size.Width
-        Dim hg As Integer = Me.Size.Height
         GroupBox2.Height = Me.Size.Height - 150
         GroupBox3.Location = New Point(GroupBox3.Location.X, Me.Height - 224)
         TreeView1.Height = Me.Height - 292

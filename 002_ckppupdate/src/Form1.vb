@@ -1,8 +1,6 @@
 Imports System.Net
 Public Class Form1
-    Dim srvok As Boolean = True
     Dim downok As Boolean = False
-    Dim tempc As String = ""
     Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
         Label1.Text = "正在检测网络……"
@@ -16,7 +14,6 @@ Public Class Form1
         Label1.Text = "网络连接正常，正在下载更新……"
         Label1.Refresh()
 
-        Dim myProcess As New Process
         Try
             For Each p As Process In Process.GetProcessesByName("校对小助手")
                 If Not p.CloseMainWindow Then
