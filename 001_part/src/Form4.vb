@@ -1,16 +1,5 @@
 Imports System.Data.OleDb 'for ACCESS
-Imports System.IO.StringReader
 Imports System.Data
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Color
-Imports System.Text
-Imports System.DirectoryServices
-Imports System.Security.Cryptography
-Imports System.Windows.Forms.GroupBox
-Imports Spire
-Imports Spire.Doc
-Imports Spire.Doc.Documents
-Imports Spire.Doc.Fields
 Public Class Form4
     Dim conn As New OleDbConnection
     Dim cmd As New OleDbCommand
